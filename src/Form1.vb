@@ -46,11 +46,12 @@ Public Class Form1
         ' GetProcessesByName takes the process name without ".exe". With no match the array is
         ' empty, Count - 1 is -1, and the loop body never runs.
         For i As Integer = 0 To Processes.Count - 1
-            ' CloseMainWindow only asks each process's main window to close and returns at once.
-            ' It neither waits nor forces the process to end, so the game may still be running,
-            ' and may still have an archive open, when the user first picks a pack. In that case
-            ' the Delete and Copy in the handlers can fail and are skipped without any message.
+            ' CloseMainWindow only asks each process's main window to close and returns at once,
+            ' so the launcher waits up to ten seconds for the game to end and release its
+            ' archives. A game still running after that can make a pick fail, which the handlers
+            ' then show in a message.
             Processes(i).CloseMainWindow()
+            Processes(i).WaitForExit(10000)
         Next
     End Sub
 
@@ -98,11 +99,15 @@ Public Class Form1
             ' to this same name, so only the latest pick from list 1 stays installed.
             dest = "zz_weapons.iwd"
             ' File.Copy without an overwrite flag fails when the destination exists, so the old
-            ' archive is deleted first. File.Delete does nothing when the file is absent. If the
-            ' source archive is missing, the Delete has already run and the Copy is skipped by On
-            ' Error Resume Next, which leaves no zz_weapons.iwd in place at all.
-            File.Delete(dest)
+            ' archive is deleted first. File.Delete does nothing when the file is absent. The
+            ' source is opened first, so a missing archive leaves the installed one in place. Err
+            ' is cleared before, so a missing picture or text alone raises no message; any failure
+            ' to open, delete or copy the archive is shown, as the pack is then not installed.
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -119,8 +124,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\2\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -134,8 +142,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\3\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -149,8 +160,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\4\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -164,8 +178,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\5\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -179,8 +196,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\6\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -194,8 +214,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\7\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -209,8 +232,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\8\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -224,8 +250,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\9\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -239,8 +268,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\10\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -254,8 +286,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\11\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -269,8 +304,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\12\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -284,8 +322,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\13\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -299,8 +340,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\14\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -314,8 +358,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\15\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -329,8 +376,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\16\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -344,8 +394,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\17\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -359,8 +412,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\18\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -374,8 +430,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\19\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -389,8 +448,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\20\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -404,8 +466,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\21\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -419,8 +484,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\22\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -434,8 +502,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\23\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -449,8 +520,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\24\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -464,8 +538,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\25\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -479,8 +556,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\26\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -494,8 +574,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\27\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -509,8 +592,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\28\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -524,8 +610,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\29\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -539,8 +628,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\30\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -554,8 +646,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\31\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -569,8 +664,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\32\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -584,8 +682,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\33\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -599,8 +700,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\34\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -614,8 +718,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\35\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -629,8 +736,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\36\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -644,8 +754,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\37\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -659,8 +772,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\38\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -674,8 +790,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\39\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -689,8 +808,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\40\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -704,8 +826,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\41\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -719,8 +844,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\42\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -734,8 +862,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\43\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -749,8 +880,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\44\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -764,8 +898,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\45\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -779,8 +916,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\46\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -794,8 +934,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\47\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -809,8 +952,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\48\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -824,8 +970,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\49\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -841,8 +990,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 1\50\Weapon Update\zz_weapons.iwd"
             dest = "zz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -858,10 +1010,13 @@ Public Class Form1
         'OPENS THE ACTUAL GAME
         On Error Resume Next
         ' The shortcut path is relative to the working directory, like every other path here.
-        ' Starting a .lnk lets the shell open the shortcut's target. Under On Error Resume Next a
-        ' failed start is skipped, and End then stops the launcher at once whether or not the game
-        ' started.
+        ' Starting a .lnk lets the shell open the shortcut's target. A failed start is shown in a
+        ' message and the launcher stays open; End stops the launcher once the game has started.
         Process.Start("Game\Steam.lnk")
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description)
+            Exit Sub
+        End If
         End
 
     End Sub
@@ -904,10 +1059,13 @@ Public Class Form1
             ' by side without one overwriting the other. Every source keeps the name
             ' zz_weapons.iwd; only the destination differs.
             dest = "zzz_weapons.iwd"
-            ' Same delete-then-copy rule as list 1. An absent source leaves no zzz_weapons.iwd
-            ' once this line has run.
-            File.Delete(dest)
+            ' Same rule as list 1: an absent source keeps the installed zzz_weapons.iwd, and a
+            ' failed install is shown.
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -923,8 +1081,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\2\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -938,8 +1099,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\3\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -953,8 +1117,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\4\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -968,8 +1135,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\5\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -983,8 +1153,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\6\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -998,8 +1171,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\7\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1013,8 +1189,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\8\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1028,8 +1207,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\9\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1043,8 +1225,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\10\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1058,8 +1243,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\11\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1073,8 +1261,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\12\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1088,8 +1279,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\13\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1103,8 +1297,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\14\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1118,8 +1315,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\15\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1133,8 +1333,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\16\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1148,8 +1351,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\17\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1163,8 +1369,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\18\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1178,8 +1387,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\19\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1193,8 +1405,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\20\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1208,8 +1423,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\21\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1223,8 +1441,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\22\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1238,8 +1459,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\23\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1253,8 +1477,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\24\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1268,8 +1495,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\25\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1283,8 +1513,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\26\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1298,8 +1531,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\27\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1313,8 +1549,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\28\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1328,8 +1567,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\29\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1343,8 +1585,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\30\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1358,8 +1603,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\31\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1373,8 +1621,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\32\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1388,8 +1639,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\33\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1403,8 +1657,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\34\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1418,8 +1675,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\35\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1433,8 +1693,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\36\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1448,8 +1711,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\37\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1463,8 +1729,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\38\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1478,8 +1747,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\39\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1493,8 +1765,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\40\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1508,8 +1783,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\41\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1523,8 +1801,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\42\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1538,8 +1819,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\43\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1553,8 +1837,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\44\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1568,8 +1855,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\45\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1583,8 +1873,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\46\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1598,8 +1891,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\47\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1613,8 +1909,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\48\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1628,8 +1927,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\49\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 
@@ -1644,8 +1946,11 @@ Public Class Form1
             Dim dest As String
             source = "Custom Models 2\50\Weapon Update\zz_weapons.iwd"
             dest = "zzz_weapons.iwd"
-            File.Delete(dest)
+            Err.Clear()
+            File.OpenRead(source).Close()
+            If Err.Number = 0 Then File.Delete(dest)
             File.Copy(source, dest)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End If
 

@@ -126,13 +126,25 @@ Public Class LauncherTests
         Assert.Equal(File.ReadAllLines("Custom Models 2/Game/Custom Models.txt"), Items("ComboBox2"))
     End Sub
 
+    ' The message box is modal, so a timer started before the pick counts and closes it.
     <Fact>
-    Public Sub PickPackWithoutArchive_RemovesTheInstalledOne()
+    Public Sub PickPackWithoutArchive_KeepsTheInstalledOneAndSaysSo()
         Open()
         Ctl("ComboBox1").SelectedIndex = 1
         File.Delete("Custom Models 1/2/Weapon Update/zz_weapons.iwd")
-        Ctl("ComboBox1").SelectedIndex = 2
-        Assert.False(File.Exists("zz_weapons.iwd"))
+        Dim messages As Integer = 0
+        Using closer As New Timer() With {.Interval = 100}
+            AddHandler closer.Tick, Sub()
+                                        For Each message As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot Launcher).ToArray()
+                                            messages += 1
+                                            message.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            Ctl("ComboBox1").SelectedIndex = 2
+        End Using
+        Assert.Equal(1, messages)
+        Assert.Equal(File.ReadAllText("Custom Models 1/1/Weapon Update/zz_weapons.iwd"), File.ReadAllText("zz_weapons.iwd"))
     End Sub
 
     <Fact>
